@@ -140,6 +140,8 @@ Public Class Form1
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         t1 = t1 + 1
+        ' Mono never raises DataReceived, so the received bytes are collected here instead.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso port1.IsOpen AndAlso port1.BytesToRead > 0 Then port1_DataReceived(port1, Nothing)
     End Sub
 
     Private Sub cboSystem_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSystem.SelectedIndexChanged

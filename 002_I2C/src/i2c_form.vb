@@ -96,6 +96,8 @@ Partial Public Class i2c_form
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         ' At the nominal 10 ms interval, 100 ticks is about one second.
         t1 += 1
+        ' Mono never raises DataReceived, so the received bytes are collected here instead.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso port1.IsOpen AndAlso port1.BytesToRead > 0 Then port1_DataReceived(port1, Nothing)
     End Sub
 
     Private Sub Label1_MouseHover(sender As System.Object, e As System.EventArgs) Handles Label1.MouseHover
