@@ -346,7 +346,7 @@ Public Class Form1
                 IASI.SendText((txtAddress.Text) & "Z" & txtC.Text)
                 editHelp.Text = editHelp.Text & vbNewLine & "Sent: " & txtAddress.Text & "Z" & txtC.Text
             Case 13
-                IASI.SendText((txtAddress.Text) & "D")
+                IASI.SendText((txtAddress.Text) & "D" & txtA.Text)
                 editHelp.Text = editHelp.Text & vbNewLine & "Command sent"
         End Select
 
