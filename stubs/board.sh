@@ -11,7 +11,7 @@ mkdir -p "$here/obj"
 gcc -shared -fPIC -o "$here/obj/modemlines.so" "$here/modemlines.c" -ldl
 dotnet build "$here/Board/Board.vbproj" -nologo -v q
 touch "$BOARD_INPUTS"
-socat PTY,link=$port,raw,echo=0 EXEC:"mono $here/Board/bin/Debug/net48/Board.exe $BOARD_INPUTS" 2>"$BOARD_LOG" &
+socat PTY,link=$port,raw,echo=0 EXEC:"mono $here/Board/bin/Debug/net48/Board.exe $BOARD_INPUTS" 2>>"$BOARD_LOG" &
 trap "kill $!" EXIT
 while [ ! -e $port ]; do sleep 0.1; done
 LD_PRELOAD=$here/obj/modemlines.so MONO_IOMAP=all "$@"
