@@ -35,4 +35,20 @@ Module FormThread
     Sub Click(ByVal control As Control, Optional ByVal handler As String = "OnMouseClick")
         GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
     End Sub
+
+    ' Runs action, pressing OK on each message box that it shows; gives back their texts.
+    Function MessagesDuring(ByVal action As Action) As String
+        Dim shown = ""
+        Dim presser As New Timer With {.Interval = 20}
+        AddHandler presser.Tick, Sub()
+                                     For Each box In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                         shown &= box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box) & "|"
+                                         CType(box.Controls(0), Button).PerformClick()
+                                     Next
+                                 End Sub
+        presser.Start()
+        action()
+        presser.Stop()
+        Return shown
+    End Function
 End Module

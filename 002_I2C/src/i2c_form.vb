@@ -49,10 +49,16 @@ Partial Public Class i2c_form
         Else
             ' The combo items are strings, so the baud rate relies on implicit conversion to
             ' Integer.
+            ' A port must be selected first: with none, SelectedIndex is -1, so this asks for one.
+            If cboPort.SelectedIndex < 0 Or cboSpeed.SelectedIndex < 0 Then MsgBox("Choose a port and a speed first") : Exit Sub
             port1.BaudRate = cboSpeed.Items(cboSpeed.SelectedIndex)
-            ' A port must be selected first: with none, SelectedIndex is -1 and the lookup throws.
             port1.PortName = cboPort.Items(cboPort.SelectedIndex)
-            port1.Open()
+            ' A port in use or unplugged fails to open; that is shown and the port stays closed.
+            Try
+                port1.Open()
+            Catch ex As Exception
+                MsgBox("Cannot open " & port1.PortName & ": " & ex.Message) : Exit Sub
+            End Try
 
             cmdOpen.Text = "Open"
             cmdOpen.BackColor = Color.LightGreen

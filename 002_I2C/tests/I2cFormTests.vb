@@ -37,6 +37,20 @@ Public Class I2cFormTests
     End Sub
 
     <Fact>
+    Sub OpenWithNoPortOrAGoneOneIsShownAndStaysClosed()
+        OnFormThread(Sub()
+                         i2c_form.Show()
+                         Assert.Equal("Choose a port and a speed first|", MessagesDuring(Sub() i2c_form.cmdOpen.PerformClick()))
+                         ' A port that was listed and then unplugged.
+                         i2c_form.cboPort.SelectedIndex = i2c_form.cboPort.Items.Add("/dev/ttyUSB9")
+                         Assert.StartsWith("Cannot open /dev/ttyUSB9: ", MessagesDuring(Sub() i2c_form.cmdOpen.PerformClick()))
+                         Assert.Equal("Closed", i2c_form.cmdOpen.Text)
+                         Assert.False(i2c_form.panSystem.Enabled Or i2c_form.port1.IsOpen)
+                         i2c_form.Close()
+                     End Sub)
+    End Sub
+
+    <Fact>
     Sub SendShowsTheReplyOrNothingWithoutAPrompt()
         WithOpenPort(Sub()
                          Received()

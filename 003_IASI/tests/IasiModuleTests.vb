@@ -1,21 +1,5 @@
 ' 003's own IASI module drives Form1 here: its connect sequence, and its errors by message box.
 Public Class IasiModuleTests
-    ' Runs action, pressing OK on each message box that it shows; gives back their texts.
-    Function MessagesDuring(ByVal action As Action) As String
-        Dim shown = ""
-        Dim presser As New Timer With {.Interval = 20}
-        AddHandler presser.Tick, Sub()
-                                     For Each box In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                         shown &= box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box) & "|"
-                                         CType(box.Controls(0), Button).PerformClick()
-                                     Next
-                                 End Sub
-        presser.Start()
-        action()
-        presser.Stop()
-        Return shown
-    End Function
-
     <Fact>
     Sub ConnectSendsEmptyLinesThenTheSignOnIsShown()
         WithOpenPort(Sub()
