@@ -74,13 +74,18 @@ Public Class Form1
             panDevice.Enabled = False
         Else
 
-            ' Both combos need a selection. With none, SelectedIndex is -1 and Items(-1) throws
-            ' before the port is touched. The speed string is converted to Integer here.
+            ' Both combos need a selection: with none, SelectedIndex is -1, so this asks for one.
+            ' The speed string is converted to Integer here.
+            If cboPort.SelectedIndex < 0 Or cboSpeed.SelectedIndex < 0 Then MsgBox("Choose a port and a speed first") : Exit Sub
             port1.BaudRate = cboSpeed.Items(cboSpeed.SelectedIndex)
             port1.PortName = cboPort.Items(cboPort.SelectedIndex)
-            ' If Open throws, the lines below do not run, so the panels stay disabled and the
-            ' button still says Closed.
-            port1.Open()
+            ' A port in use or unplugged fails to open. That is shown, and the panels stay disabled
+            ' and the button still says Closed.
+            Try
+                port1.Open()
+            Catch ex As Exception
+                MsgBox("Cannot open " & port1.PortName & ": " & ex.Message) : Exit Sub
+            End Try
 
             cmdOpen.Text = "Open"
             cmdOpen.BackColor = Color.LightGreen

@@ -24,6 +24,20 @@ Public Class PortTests
     End Sub
 
     <Fact>
+    Sub OpenWithNoPortOrAGoneOneIsShownAndStaysClosed()
+        OnFormThread(Sub()
+                         Form1.Show()
+                         Assert.Equal("Choose a port and a speed first|", MessagesDuring(Sub() Form1.cmdOpen.PerformClick()))
+                         ' A port that was listed and then unplugged.
+                         Form1.cboPort.SelectedIndex = Form1.cboPort.Items.Add("/dev/ttyUSB9")
+                         Assert.StartsWith("Cannot open /dev/ttyUSB9: ", MessagesDuring(Sub() Form1.cmdOpen.PerformClick()))
+                         Assert.Equal("Closed", Form1.cmdOpen.Text)
+                         Assert.False(Form1.panSystem.Enabled Or Form1.port1.IsOpen)
+                         Form1.Close()
+                     End Sub)
+    End Sub
+
+    <Fact>
     Sub ConnectShowsTheSignOnInvertedAndNonInverted()
         WithOpenPort(Sub()
                          Form1.cmdInv.PerformClick()
