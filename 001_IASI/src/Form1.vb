@@ -321,11 +321,11 @@ Public Class Form1
                 editHelp.Text = editHelp.Text & vbNewLine & "Device set back to factory defaults"
 
             Case 5
-                ' Val reads leading digits and gives 0 for empty or non-numeric text. With "20" at
-                ' address "a" this sends "aG 20 10", because Str adds a leading space.
-                If Len(txtA.Text) > 0 Then binarybyte = Val(txtA.Text) Else binarybyte = 0
+                ' The start address is read as hex, and Val gives 0 for empty or non-hex text. With
+                ' "1A" at address "a" this sends "aG 1A 10".
+                If Len(txtA.Text) > 0 Then binarybyte = Val("&H" & txtA.Text) Else binarybyte = 0
                 ' The trailing count " 10" matches the 0x10 bytes named in the help text.
-                result = IASI.SendText((txtAddress.Text) & "G" & Str(binarybyte) & " 10")
+                result = IASI.SendText((txtAddress.Text) & "G " & Hex(binarybyte) & " 10")
                 editHelp.Text = editHelp.Text & vbNewLine & "Values returned:" & result
             Case 6
                 IASI.SendText((txtAddress.Text) & "M")
@@ -335,8 +335,8 @@ Public Class Form1
                 editHelp.Text = editHelp.Text & vbNewLine & "Output for this device is now non-inverted"
             Case 8
                 ' Parsed as in case 5; empty input reads from 0.
-                If Len(txtA.Text) > 0 Then binarybyte = Val(txtA.Text) Else binarybyte = 0
-                result = IASI.SendText((txtAddress.Text) & "P" & Str(binarybyte) & " 10")
+                If Len(txtA.Text) > 0 Then binarybyte = Val("&H" & txtA.Text) Else binarybyte = 0
+                result = IASI.SendText((txtAddress.Text) & "P " & Hex(binarybyte) & " 10")
                 editHelp.Text = editHelp.Text & vbNewLine & "Text returned:" & result
             Case 9
                 IASI.SendText((txtAddress.Text) & "R")

@@ -42,7 +42,13 @@ Public Class SystemTests
                          Assert.EndsWith("Values returned:68 69 00 00 00 00 00 00 00 00 00 00 00 00 00 00 >", Form1.editHelp.Text)
                          DoIt("P-Print contents of EEPROM", "10")
                          Assert.EndsWith("Text returned:hi>", Form1.editHelp.Text)
-                         Assert.Equal("aB10 'hi'|aG 10 10|aP 10 10|", Received().Replace(vbLf, "|"))
+                         ' Start addresses are hex.
+                         DoIt("B-Write to EEPROM as Text", "1A", "ok")
+                         DoIt("G-Read EEPROM", "1A")
+                         Assert.EndsWith("Values returned:6F 6B 00 00 00 00 00 00 00 00 00 00 00 00 00 00 >", Form1.editHelp.Text)
+                         DoIt("P-Print contents of EEPROM", "1a")
+                         Assert.EndsWith("Text returned:ok>", Form1.editHelp.Text)
+                         Assert.Equal("aB10 'hi'|aG 10 10|aP 10 10|aB1A 'ok'|aG 1A 10|aP 1A 10|", Received().Replace(vbLf, "|"))
                      End Sub)
     End Sub
 
