@@ -128,7 +128,7 @@ Public Class Form1
         textIn = textIn & port1.ReadExisting
     End Sub
     Private Sub cmdInv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInv.Click
-        textIn = 0
+        textIn = ""
         txtInv.Text = "Wait..."
         ' The argument 1 or 0 matches the inverted or non-inverted button.
         IASI.Connect(1)
@@ -137,7 +137,7 @@ Public Class Form1
         txtInv.Text = textIn
     End Sub
     Private Sub cmdNon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNon.Click
-        textIn = 0
+        textIn = ""
         txtNon.Text = "Wait..."
         IASI.Connect(0)
         
@@ -378,7 +378,7 @@ Public Class Form1
     Private Sub cmdSteps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSteps.Click
         Dim stat As Integer
         setAll()
-        textIn = 0
+        textIn = ""
         ' With "200" in txtSteps at address "a" this sends "an200".
         IASI.SendText1((txtAddress.Text) & "n" & txtSteps.Text)
         stat = 1
