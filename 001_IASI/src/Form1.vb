@@ -13,9 +13,10 @@ Public Class Form1
     ''' </summary>
     Public textIn As String
     ''' <summary>
-    ''' Value of t1 when a spinner last sent its value.
+    ''' Value of t1 when spnA, and when spnB, last sent its value.
     ''' </summary>
     Public timeSpin As Integer
+    Public timeSpinB As Integer
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Turns off the WinForms check that throws when a control is used from a thread other than
@@ -92,7 +93,7 @@ Public Class Form1
             panSystem.Enabled = True
             panDevice.Enabled = True
             ' Setting the spinners raises ValueChanged, so opening the port can send "wa 100" and
-            ' "wb 100". The second is skipped if both fall in the same Timer1 tick.
+            ' "wb 100".
             spnA.Value = 100
             spnB.Value = 100
         End If
@@ -465,8 +466,7 @@ Public Class Form1
 
     Private Sub spnA_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles spnA.ValueChanged
         ' A spinner value is sent only if Timer1 has ticked since the last send, so several
-        ' changes within one tick send only the first. timeSpin is shared with spnB, so changes to
-        ' A and B in the same tick also send only the first.
+        ' changes within one tick send only the first. spnB keeps its own time in timeSpinB.
         If timeSpin <> t1 Then
             timeSpin = t1
             ' Str adds a leading space to positive numbers, so 100 at address "a" sends "awa 100".
@@ -516,10 +516,10 @@ Public Class Form1
     End Sub
 
     Private Sub spnB_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles spnB.ValueChanged
-        ' This uses the same throttle as spnA and shares timeSpin with it. A value skipped here is
+        ' This uses the same throttle as spnA, with its own timeSpinB. A value skipped here is
         ' not sent until the spinner changes again.
-        If timeSpin <> t1 Then
-            timeSpin = t1
+        If timeSpinB <> t1 Then
+            timeSpinB = t1
             IASI.SendText1((txtAddress.Text) & "wb" & Str(spnB.Value))
         End If
     End Sub
