@@ -6,7 +6,7 @@ Partial Public Class i2c_form
     Public t1 As Integer
     Public textIn As String
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub i2c_form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' DataReceived runs on a thread-pool thread, so this turns off the check that would
         ' otherwise throw when controls are used from a thread other than the UI one.
