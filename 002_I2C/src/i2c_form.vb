@@ -86,13 +86,13 @@ Partial Public Class i2c_form
     Private Sub cmdSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSend.Click
     Dim ans as string
     ans =  i2c.SendText(txtSend.Text)
-        editHelp.Text = editHelp.Text & Chr(13) & Chr(10) & ans
+        editHelp.Text = editHelp.Text & vbCrLf & ans
     End Sub
     '
     Sub Sout(ByVal t)
         port1.Write(t)
         ' Every command ends with a carriage return.
-        port1.Write(Chr(13))
+        port1.Write(vbCr)
     End Sub
     Private Sub port1_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles port1.DataReceived
         ' Input is appended across events because a single event may hold only part of a reply.
