@@ -283,7 +283,7 @@ Public Class Form1
     End Sub
     Private Sub cmdDoIt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDoIt.Click
         Dim result As String
-        Dim binarybyte As Integer
+        Dim startAddress As Integer
         ' This uses the same index order as cboSystem_SelectedIndexChanged. Every command is
         ' prefixed with txtAddress, so that box must hold the device's current address.
         Select Case cboSystem.SelectedIndex
@@ -324,9 +324,9 @@ Public Class Form1
             Case 5
                 ' The start address is read as hex, and Val gives 0 for empty or non-hex text. With
                 ' "1A" at address "a" this sends "aG 1A 10".
-                If Len(txtA.Text) > 0 Then binarybyte = Val("&H" & txtA.Text) Else binarybyte = 0
+                If Len(txtA.Text) > 0 Then startAddress = Val("&H" & txtA.Text) Else startAddress = 0
                 ' The trailing count " 10" matches the 0x10 bytes named in the help text.
-                result = IASI.SendText((txtAddress.Text) & "G " & Hex(binarybyte) & " 10")
+                result = IASI.SendText((txtAddress.Text) & "G " & Hex(startAddress) & " 10")
                 editHelp.Text = editHelp.Text & vbNewLine & "Values returned:" & result
             Case 6
                 IASI.SendText((txtAddress.Text) & "M")
@@ -336,8 +336,8 @@ Public Class Form1
                 editHelp.Text = editHelp.Text & vbNewLine & "Output for this device is now non-inverted"
             Case 8
                 ' Parsed as in case 5; empty input reads from 0.
-                If Len(txtA.Text) > 0 Then binarybyte = Val("&H" & txtA.Text) Else binarybyte = 0
-                result = IASI.SendText((txtAddress.Text) & "P " & Hex(binarybyte) & " 10")
+                If Len(txtA.Text) > 0 Then startAddress = Val("&H" & txtA.Text) Else startAddress = 0
+                result = IASI.SendText((txtAddress.Text) & "P " & Hex(startAddress) & " 10")
                 editHelp.Text = editHelp.Text & vbNewLine & "Text returned:" & result
             Case 9
                 IASI.SendText((txtAddress.Text) & "R")
