@@ -626,24 +626,20 @@ Public Class Form1
             txtAtoD.Text = IASI.Getvalue(txtAddress.Text & "v")
             ' A digital line is read back only in input mode, where its checkbox is disabled.
             If Not chkA.Enabled Then
-                If Not chkA.Enabled Then
-                    r = IASI.Getvalue(txtAddress.Text & "da")
-                    If r = "1" Then
-                        chkA.Checked = True
-                    Else
-                        chkA.Checked = False
-                    End If
+                r = IASI.Getvalue(txtAddress.Text & "da")
+                If r = "1" Then
+                    chkA.Checked = True
+                Else
+                    chkA.Checked = False
                 End If
             End If
 
             If Not chkB.Enabled Then
-                If Not chkB.Enabled Then
-                    r = IASI.Getvalue(txtAddress.Text & "db")
-                    If r = "1" Then
-                        chkB.Checked = True
-                    Else
-                        chkB.Checked = False
-                    End If
+                r = IASI.Getvalue(txtAddress.Text & "db")
+                If r = "1" Then
+                    chkB.Checked = True
+                Else
+                    chkB.Checked = False
                 End If
             End If
         End If
